@@ -156,4 +156,45 @@ Public Class clsHome
         End Try
     End Function
 
+    ''' <summary>
+    ''' Writes one line of a sheet, keyed on terrNum, sheetNum and lineNum: an existing line is
+    ''' updated in place, a new one inserted. Blank fields are stored as Null.
+    ''' </summary>
+    Public Function saveHome(ByVal terrNum As String, ByVal sheetNum As Integer, ByVal lineNum As Integer, ByVal addr1 As String, ByVal addr2 As String, ByVal v_date As String, ByVal v_symbol As String, ByVal comments As String) As Boolean
+        Try
+            cn.Open()
+            ' Both statements take the same values in the same order: the fields, then the key.
+            Dim values() As Object = {an(addr1), an(addr2), an(v_date), an(v_symbol), an(comments), If(terrNum, ""), sheetNum, lineNum}
+            Dim cmd As New OleDbCommand("update Homes set addr1 = ?, addr2 = ?, v_date = ?, v_symbol = ?, comments = ? where terrNum = ? and sheetNum = ? and lineNum = ?", cn)
+            For Each value As Object In values
+                cmd.Parameters.AddWithValue("?", value)
+            Next
+            If cmd.ExecuteNonQuery = 0 Then
+                cmd = New OleDbCommand("insert into Homes (addr1, addr2, v_date, v_symbol, comments, terrNum, sheetNum, lineNum) values (?,?,?,?,?,?,?,?)", cn)
+                For Each value As Object In values
+                    cmd.Parameters.AddWithValue("?", value)
+                Next
+                saveHome = (cmd.ExecuteNonQuery = 1)
+            Else
+                saveHome = True
+            End If
+            cn.Close()
+        Catch
+            Err.Raise(999, , Err.Description)
+        End Try
+    End Function
+    Public Function deleteHome(ByVal terrNum As String, ByVal sheetNum As Integer, ByVal lineNum As Integer) As Boolean
+        Try
+            cn.Open()
+            Dim cmd As New OleDbCommand("delete from Homes where terrNum = ? and sheetNum = ? and lineNum = ?", cn)
+            cmd.Parameters.AddWithValue("?", If(terrNum, ""))
+            cmd.Parameters.AddWithValue("?", sheetNum)
+            cmd.Parameters.AddWithValue("?", lineNum)
+            deleteHome = (cmd.ExecuteNonQuery = 1)
+            cn.Close()
+        Catch
+            Err.Raise(999, , Err.Description)
+        End Try
+    End Function
+
 End Class
