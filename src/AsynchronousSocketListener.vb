@@ -120,7 +120,7 @@ Public Class AsynchronousSocketListener
             Dim strTerritoryId As String = splitIn(3)
 
             Dim clsTerr As New clsTerritory
-            rtn = clsTerr.checkOutTerrFromMobileDevice(strMobileDeviceId, CInt(strPubId), strTerritoryId)
+            rtn = clsTerr.checkOutTerrFromMobileDevice(strTerritoryId, CInt(strPubId), strMobileDeviceId)
         ElseIf incoming.StartsWith("<CHECKIN>") Then
             Dim splitIn() As String = Strings.Split(incoming, "><")
             Dim strMobileDeviceId As String = splitIn(1)
@@ -130,7 +130,7 @@ Public Class AsynchronousSocketListener
             dset = dset.Substring(0, Len(dset) - 5)
 
             Dim clsCheckIn As New clsCheckIn
-            rtn = clsCheckIn.checkInTerrFromMobileDevice(strMobileDeviceId, CInt(strPubId), strTerritoryId, dset)
+            rtn = clsCheckIn.checkInTerrFromMobileDevice(strTerritoryId, CInt(strPubId), strMobileDeviceId, dset)
         End If
 
         rtn &= "<EOF>"

@@ -195,6 +195,7 @@ Public Class frmCheckInTerr
         Catch
             MsgBox("ERROR: frmCheckInTerr.checkInTerritory: " & Err.Description, MsgBoxStyle.Critical)
             retStr = "ERROR: frmCheckInTerr.checkInTerritory: " & Err.Description
+            checkInTerritory = retStr
         End Try
 
     End Function

@@ -419,6 +419,7 @@ Public Class frmNewPublisher
             txtPubFirstName.Text = stuPub.publisherFirstName
             txtPubLastName.Text = stuPub.publisherLastName
             txtPubAddr1.Text = stuPub.publisherAddr1
+            txtPubAddr2.Text = stuPub.publisherAddr2
             txtPubCity.Text = stuPub.publisherCity
             txtPubState.Text = stuPub.publisherState
             txtPubZip.Text = stuPub.publisherZip
@@ -440,8 +441,7 @@ Public Class frmNewPublisher
         Try
             Dim stuPublisher As New clsPublisher
             stuPub = stuPublisher.setupPubStruc(publisherId)
-            ' Clearing first means a field that populatePubFields does not set shows empty rather
-            ' than the previous publisher's value.
+            ' Clearing first leaves no trace of the previous publisher's values.
             Call clearFields()
             Call populatePubFields(stuPub)
         Catch

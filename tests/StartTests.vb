@@ -1,0 +1,88 @@
+Imports Microsoft.Win32
+
+Public Class StartTests
+
+    Private Shared Function columns(ByVal table As String) As DataColumnCollection
+        Select Case table
+            Case "Territories"
+                Return New clsTerritory().getAllTerritories().Tables("Default").Columns
+            Case "Publishers"
+                Return New clsPublisher().getAllPublishers(True).Tables("Default").Columns
+            Case Else
+                Return New clsHome().getAllHomes().Tables("Default").Columns
+        End Select
+    End Function
+
+    <Fact>
+    Public Sub MainReadsSettingsWritesDefaultsOnFirstRunAndOpensTheMainWindow()
+        IO.File.Delete(dbFile)
+        Registry.CurrentUser.DeleteSubKeyTree("Software\TerrOrg", False)
+        language = Nothing
+        Dim mainShown As Boolean
+        Using d As New Dialogs(Sub(f)
+                                   mainShown = mainShown Or TypeOf f Is frmMain
+                                   f.Close()
+                               End Sub)
+            Module1.Main()
+            Assert.Equal("", d.Text)
+        End Using
+        Assert.True(mainShown)
+        Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\TerrOrg")
+        Assert.Equal("0", key.GetValue("Language"))
+        Assert.Equal("1", key.GetValue("SaveData"))
+        Assert.Equal("0", key.GetValue("OpenSortNumeric"))
+        Assert.Equal("English", language)
+        Assert.True(savedata)
+        Assert.False(OpenSortNumeric)
+        ' The main window made the database from the schema.
+        Assert.True(IO.File.Exists(dbFile))
+
+        key = Registry.CurrentUser.CreateSubKey("Software\TerrOrg")
+        key.SetValue("Language", "4")
+        key.SetValue("SaveData", "0")
+        key.SetValue("OpenSortNumeric", "1")
+        Using d As New Dialogs(Sub(f) f.Close())
+            Module1.Main()
+        End Using
+        Assert.Equal("German", language)
+        Assert.False(savedata)
+        Assert.True(OpenSortNumeric)
+    End Sub
+
+    <Fact>
+    Public Sub NewDatabaseComesFromTheSchemaAndTheFixesLeaveItAsItIs()
+        fresh()
+        For Each name As String In {"TerrNum", "TerrSheets", "CurrentPubCoDate", "TerrImage"}
+            Assert.NotNull(columns("Territories")(name))
+        Next
+        Assert.NotNull(columns("Publishers")("mobileDeviceId"))
+        Assert.NotNull(columns("Homes")("id"))
+        Assert.NotNull(columns("Homes")("RowType"))
+        Dim count As Integer = columns("Homes").Count
+        Assert.True(New clsHome().fixHomesTable())
+        Assert.True(New clsPublisher().fixPublishersTable())
+        Assert.Equal(count, columns("Homes").Count)
+    End Sub
+
+    <Fact>
+    Public Sub AnOlderDatabaseGetsHomesIdRowTypeAndMobileDeviceId()
+        fresh()
+        IO.File.WriteAllBytes(dbFile, New Byte() {})
+        sql("CREATE TABLE Territories (TerrNum TEXT, TerrSheets INT, CurrentPubId INT)")
+        sql("CREATE TABLE Publishers (publisherId INT, publisherFirstName TEXT, publisherLastName TEXT)")
+        sql("CREATE TABLE Homes (terrNum TEXT, sheetNum INT, lineNum INT, addr1 TEXT, addr2 TEXT, v_date TEXT, v_symbol TEXT, comments TEXT)")
+        sql("INSERT INTO Homes (terrNum, sheetNum, lineNum, addr1) VALUES ('1', 1, 1, 'Old line')")
+        Assert.Null(columns("Homes")("id"))
+
+        Call New frmMain().openDatabase()
+
+        Assert.NotNull(columns("Publishers")("mobileDeviceId"))
+        Assert.NotNull(columns("Homes")("RowType"))
+        sql("INSERT INTO Homes (terrNum, sheetNum, lineNum, addr1) VALUES ('1', 1, 2, 'New line')")
+        Dim homes As DataTable = New clsHome().getOneHomes("1").Tables("Default")
+        ' The autonumber column numbers the old rows and each new one.
+        Assert.Equal(1L, CLng(homes.Rows(0)("id")))
+        Assert.Equal(2L, CLng(homes.Rows(1)("id")))
+    End Sub
+
+End Class
