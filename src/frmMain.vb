@@ -8,7 +8,7 @@ Public Class frmMain
     Private shownTerr As String = ""
     Private sheetNum As Integer
     Private terrSheets As Integer
-    Private homes As DataTable
+    Private WithEvents homes As DataTable
     Private noTerrMsg, sheetText, ofText, columnTitles() As String
 
     Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -62,16 +62,17 @@ Public Class frmMain
                 Dim home As New clsHome
                 terrSheets = terr.setupTerrStruc(shownTerr).TerrSheets
                 homes = home.getHomesSheet(shownTerr, sheetNum).Tables("Default")
-                ' A new line takes the number after the sheet's last line.
-                Dim lastLine As Object = homes.Compute("Max(lineNum)", "")
-                homes.Columns("lineNum").AutoIncrement = True
-                homes.Columns("lineNum").AutoIncrementSeed = si(lastLine) + 1
             End If
             grdHomes.DataSource = homes
             showSheetState()
         Catch
             MsgBox("ERROR: frmMain.loadSheet: " & Err.Description, MsgBoxStyle.Critical)
         End Try
+    End Sub
+
+    ' A new line takes the number after the sheet's last line.
+    Private Sub homes_TableNewRow(ByVal sender As Object, ByVal e As DataTableNewRowEventArgs) Handles homes.TableNewRow
+        e.Row("lineNum") = si(homes.Compute("Max(lineNum)", "")) + 1
     End Sub
 
     Private Sub showSheetState()
@@ -143,6 +144,7 @@ Public Class frmMain
             Dim terr As New clsTerritory
             Dim newSheet As Integer = Math.Max(sheetNum, terrSheets) + 1
             terr.updateTerrSheets(shownTerr, newSheet)
+            terrSheets = newSheet
             moveToSheet(newSheet)
         Catch
             MsgBox("ERROR: frmMain.cmdAddSheet_Click: " & Err.Description, MsgBoxStyle.Critical)

@@ -37,7 +37,7 @@ Public Class ExcelApplication
         For Each cell As KeyValuePair(Of Integer, ExcelRange) In sheet
             Dim text As String = Convert.ToString(cell.Value.Value)
             If text <> "" Or cell.Value.Interior.ColorIndex = 1 Then
-                Console.WriteLine("R{0}C{1}{2} {3}", cell.Key \ 1000, cell.Key Mod 1000, If(cell.Value.Interior.ColorIndex = 1, " [black]", ""), text)
+                Console.WriteLine(String.Format("R{0}C{1}{2} {3}", cell.Key \ 1000, cell.Key Mod 1000, If(cell.Value.Interior.ColorIndex = 1, " [black]", ""), text).TrimEnd())
             End If
         Next
     End Sub

@@ -1,0 +1,82 @@
+Imports System.Linq
+
+Public Class SheetTests
+
+    ' Types a line into the shown sheet, as a user adds a row in the grid.
+    Private Shared Sub typeLine(ByVal m As frmMain, ByVal addr1 As String, ByVal addr2 As String)
+        Dim homes As DataTable = m.grdHomes.DataSource
+        Dim row As DataRow = homes.NewRow()
+        row("addr1") = addr1
+        row("addr2") = addr2
+        homes.Rows.Add(row)
+    End Sub
+
+    Private Shared Function lines(ByVal terrNum As String) As String()
+        Return New clsHome().getOneHomes(terrNum).Tables("Default").Rows.Cast(Of DataRow) _
+            .Select(Function(r) CStr(r("sheetNum")) & "." & CStr(r("lineNum")) & " " & rn(r("addr1"))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub LinesOnTwoSheetsAreSavedUpdatedInPlaceAndDeletedOnlyWhenConfirmed()
+        fresh()
+        newTerritory("1")
+        openTerrName = "1"
+        Dim confirm As Boolean
+        Using d As New Dialogs(Sub(dlg)
+                                   Dim ask As frmEditTerritoryDel = dlg
+                                   Assert.Contains("2 Elm Elm St", ask.lblDelMsg.Text)
+                                   If confirm Then ask.Command1.PerformClick() Else ask.Command2.PerformClick()
+                               End Sub), m As New frmMain
+            m.Show()
+            Assert.Equal("Sheet 1 of 1", m.lblSheet.Text)
+            typeLine(m, "1 Elm", "Elm St")
+            typeLine(m, "2 Elm", "Elm St")
+            ' Adding a sheet saves the shown one first and counts the new one in.
+            m.cmdAddSheet.PerformClick()
+            Assert.Equal(2, New clsTerritory().setupTerrStruc("1").TerrSheets)
+            Assert.Equal("Sheet 2 of 2", m.lblSheet.Text)
+            typeLine(m, "9 Oak", "Oak St")
+            m.cmdPrevSheet.PerformClick()
+            Assert.Equal({"1.1 1 Elm", "1.2 2 Elm", "2.1 9 Oak"}, lines("1"))
+            Assert.Equal(2, New clsHome().getHomesSheet("1", 1).Tables("Default").Rows.Count)
+
+            CType(m.grdHomes.DataSource, DataTable).Rows(0)("addr1") = "1A Elm"
+            m.cmdSave.PerformClick()
+            Assert.Equal({"1.1 1A Elm", "1.2 2 Elm", "2.1 9 Oak"}, lines("1"))
+
+            m.grdHomes.CurrentCell = m.grdHomes.Rows(1).Cells("addr1")
+            m.cmdDeleteLine.PerformClick()
+            Assert.Equal(3, lines("1").Length)
+            confirm = True
+            m.cmdDeleteLine.PerformClick()
+            Assert.Equal({"1.1 1A Elm", "2.1 9 Oak"}, lines("1"))
+            Assert.Equal(1, m.grdHomes.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Assert.Empty(d.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithSaveDataOffMovingSheetsKeepsTheLinesUnsavedAndAnotherTerritoryShowsItsFirstSheet()
+        fresh()
+        savedata = False
+        newTerritory("1")
+        newTerritory("2")
+        Call New clsTerritory().updateTerrSheets("1", 2)
+        Call New clsHome().saveHome("2", 1, 1, "5 Pine", "Pine St", "", "", "")
+        openTerrName = "1"
+        Using d As New Dialogs(Sub(dlg)
+                                   openTerrName = "2"
+                                   dlg.Close()
+                               End Sub), m As New frmMain
+            m.Show()
+            typeLine(m, "1 Elm", "Elm St")
+            m.cmdNextSheet.PerformClick()
+            Assert.Empty(lines("1"))
+            m.mnuOpenTerr.PerformClick()
+            Assert.Equal("Territory 2", m.lblOpenTerr.Text)
+            Assert.Equal("Sheet 1 of 1", m.lblSheet.Text)
+            Assert.Equal("5 Pine", m.grdHomes.Rows(0).Cells("addr1").Value)
+        End Using
+    End Sub
+
+End Class
