@@ -64,11 +64,14 @@ Public Class AsynchronousSocketListener
         ' Get the socket that handles the client request.
         Dim listener As Socket = CType(ar.AsyncState, Socket)
 
+        ' A listener closed by StopListening ends here. Only that counts: Mono raises a
+        ' SocketException for Available on a listening socket that is still open.
         Try
             If listener.Available <> 0 Then
             End If
-        Catch Ex As Exception
+        Catch Ex As ObjectDisposedException
             Return
+        Catch Ex As SocketException
         End Try
 
         Dim handler As Socket = listener.EndAccept(ar)

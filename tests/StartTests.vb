@@ -15,6 +15,22 @@ Public Class StartTests
 
     <Fact>
     Public Sub MainReadsSettingsWritesDefaultsOnFirstRunAndOpensTheMainWindow()
+        ' The user's own settings are put back afterwards.
+        Dim own As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\TerrOrg")
+        Dim saved() As Object = If(own Is Nothing, Nothing, {own.GetValue("Language"), own.GetValue("SaveData"), own.GetValue("OpenSortNumeric")})
+        Try
+            startTwice()
+        Finally
+            If saved IsNot Nothing Then
+                own = Registry.CurrentUser.CreateSubKey("Software\TerrOrg")
+                own.SetValue("Language", saved(0))
+                own.SetValue("SaveData", saved(1))
+                own.SetValue("OpenSortNumeric", saved(2))
+            End If
+        End Try
+    End Sub
+
+    Private Shared Sub startTwice()
         IO.File.Delete(dbFile)
         Registry.CurrentUser.DeleteSubKeyTree("Software\TerrOrg", False)
         language = Nothing

@@ -1,0 +1,62 @@
+Public Class PublisherTests
+
+    <Fact>
+    Public Sub CreateRefusesAMissingNameAndCreatesThePublisher()
+        fresh()
+        openMode2 = "create"
+        Using d As New Dialogs, f As New frmNewPublisher
+            f.Show()
+            Assert.False(f.cmdUpdate.Visible)
+            f.txtPubLastName.Text = "Smith"
+            f.cmdNew.PerformClick()
+            Assert.Equal({"Please Enter Publisher First Name."}, d.Messages)
+            f.txtPubFirstName.Text = "Ann"
+            f.txtPubAddr2.Text = "Apt 4"
+            f.cmdNew.PerformClick()
+            Assert.Equal("Publisher Ann Smith was created successfully.", d.Messages(1))
+        End Using
+        Dim pub As clsPublisher.Publisher = New clsPublisher().setupPubStruc(1)
+        Assert.Equal("Smith, Ann", pub.publisherFullName)
+        Assert.Equal("Apt 4", pub.publisherAddr2)
+    End Sub
+
+    <Fact>
+    Public Sub EditShowsEveryFieldUpdatesSavesOnLeavingAndDeletesOnlyAPublisherWithNoTerritoryOut()
+        fresh()
+        Dim ann As Integer = newPublisher("Ann", "Smith")
+        Dim bob As Integer = newPublisher("Bob", "Jones")
+        newTerritory("1")
+        Call New clsTerritory().checkOutTerritory("1", ann, Today)
+        openMode2 = "edit"
+        Using d As New Dialogs With {.Answer = DialogResult.Yes}, f As New frmNewPublisher
+            f.Show()
+            ' Name order puts Jones first.
+            Assert.Equal("Bob", f.txtPubFirstName.Text)
+            Assert.Equal("Apt 2", f.txtPubAddr2.Text)
+            f.txtPubCity.Text = "Hilltown"
+            f.cmdUpdate.PerformClick()
+            Assert.Equal("Publisher Bob Jones was updated successfully.", d.Messages(0))
+            Dim stored As clsPublisher.Publisher = New clsPublisher().setupPubStruc(bob)
+            Assert.Equal("Hilltown", stored.publisherCity)
+            Assert.Equal("Apt 2", stored.publisherAddr2)
+
+            f.Slider1.Value = 1
+            Assert.Equal("Ann", f.txtPubFirstName.Text)
+            f.cmdDelete.PerformClick()
+            Assert.Equal("ERROR: Publisher cannot be deleted because he has a territory checked out!", d.Messages(2))
+            Assert.Equal("Ann", New clsPublisher().setupPubStruc(ann).publisherFirstName)
+
+            f.Slider1.Value = 0
+            f.cmdDelete.PerformClick()
+            Assert.Equal("Publisher Bob Jones was deleted successfully.", d.Messages(4))
+            Assert.Equal(0, New clsPublisher().setupPubStruc(bob).publisherId)
+
+            Assert.Equal("Ann", f.txtPubFirstName.Text)
+            f.txtPubPhone.Text = "555-0101"
+            f.Close()
+            Assert.Equal("Would you like to save changes to the current publisher?", d.Messages(5))
+        End Using
+        Assert.Equal("555-0101", New clsPublisher().setupPubStruc(ann).publisherPhone)
+    End Sub
+
+End Class
