@@ -39,6 +39,7 @@ Partial Class frmMain
     Public WithEvents cmdAddSheet As System.Windows.Forms.Button
     Public WithEvents cmdSave As System.Windows.Forms.Button
     Public WithEvents cmdDeleteLine As System.Windows.Forms.Button
+    Public WithEvents cmdAddLine As System.Windows.Forms.Button
     Public WithEvents grdHomes As System.Windows.Forms.DataGridView
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -66,6 +67,7 @@ Partial Class frmMain
         Me.cmdAddSheet = New System.Windows.Forms.Button
         Me.cmdSave = New System.Windows.Forms.Button
         Me.cmdDeleteLine = New System.Windows.Forms.Button
+        Me.cmdAddLine = New System.Windows.Forms.Button
         Me.grdHomes = New System.Windows.Forms.DataGridView
         Me.mnuMain.SuspendLayout()
         CType(Me.grdHomes, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -130,21 +132,30 @@ Partial Class frmMain
         Me.cmdDeleteLine.Size = New System.Drawing.Size(105, 25)
         Me.cmdDeleteLine.TabIndex = 5
         '
+        'cmdAddLine
+        '
+        Me.cmdAddLine.Location = New System.Drawing.Point(552, 60)
+        Me.cmdAddLine.Name = "cmdAddLine"
+        Me.cmdAddLine.Size = New System.Drawing.Size(105, 25)
+        Me.cmdAddLine.TabIndex = 6
+        '
         'grdHomes
         '
         Me.grdHomes.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.grdHomes.AllowUserToAddRows = False
         Me.grdHomes.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdHomes.Location = New System.Drawing.Point(12, 92)
         Me.grdHomes.Name = "grdHomes"
         Me.grdHomes.Size = New System.Drawing.Size(736, 376)
-        Me.grdHomes.TabIndex = 6
+        Me.grdHomes.TabIndex = 7
         '
         'frmMain
         '
         Me.ClientSize = New System.Drawing.Size(760, 480)
         Me.Controls.Add(Me.grdHomes)
+        Me.Controls.Add(Me.cmdAddLine)
         Me.Controls.Add(Me.cmdDeleteLine)
         Me.Controls.Add(Me.cmdSave)
         Me.Controls.Add(Me.cmdAddSheet)

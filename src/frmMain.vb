@@ -97,6 +97,7 @@ Public Class frmMain
         cmdAddSheet.Enabled = isOpen
         cmdSave.Enabled = isOpen
         cmdDeleteLine.Enabled = isOpen
+        cmdAddLine.Enabled = isOpen
     End Sub
 
     ''' <summary>
@@ -107,6 +108,7 @@ Public Class frmMain
         If homes Is Nothing Then Exit Sub
         Try
             grdHomes.EndEdit()
+            BindingContext(homes).EndCurrentEdit()
             If homes.GetChanges() Is Nothing Then Exit Sub
             Dim home As New clsHome
             For Each row As DataRow In homes.Rows
@@ -153,6 +155,12 @@ Public Class frmMain
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         saveSheet()
+    End Sub
+
+    Private Sub cmdAddLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddLine.Click
+        homes.Rows.Add(homes.NewRow())
+        grdHomes.CurrentCell = grdHomes.Rows(grdHomes.Rows.Count - 1).Cells("addr1")
+        grdHomes.BeginEdit(True)
     End Sub
 
     ''' <summary>
@@ -276,6 +284,7 @@ Public Class frmMain
                 cmdAddSheet.Text = "Add Sheet"
                 cmdSave.Text = "Save"
                 cmdDeleteLine.Text = "Delete Line"
+                cmdAddLine.Text = "Add Line"
                 noTerrMsg = "No territory is open. Please open a territory first."
                 sheetText = "Sheet"
                 ofText = "of"
@@ -300,6 +309,7 @@ Public Class frmMain
                 cmdAddSheet.Text = "Agregar Hoja"
                 cmdSave.Text = "Guardar"
                 cmdDeleteLine.Text = "Borrar Linea"
+                cmdAddLine.Text = "Agregar Linea"
                 noTerrMsg = "No hay un territorio abierto. Favor de abrir un territorio primero."
                 sheetText = "Hoja"
                 ofText = "de"
@@ -324,6 +334,7 @@ Public Class frmMain
                 cmdAddSheet.Text = "Blatt hinzufügen"
                 cmdSave.Text = "Speichern"
                 cmdDeleteLine.Text = "Zeile löschen"
+                cmdAddLine.Text = "Zeile hinzufügen"
                 noTerrMsg = "Kein Gebiet geöffnet. Bitte zuerst ein Gebiet öffnen."
                 sheetText = "Blatt"
                 ofText = "von"

@@ -39,7 +39,9 @@ Public Class frmPicture
     End Sub
 
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
-        ' this prints the graphic
+        ' this prints the graphic; under Mono a preview leaves its own controller on pd, so the
+        ' printer's is put back first
+        Me.pd.PrintController = New Printing.StandardPrintController()
         Me.pd.Print()
     End Sub
 

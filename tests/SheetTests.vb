@@ -2,13 +2,13 @@ Imports System.Linq
 
 Public Class SheetTests
 
-    ' Types a line into the shown sheet, as a user adds a row in the grid.
+    ' Adds a line to the shown sheet and types into it, as a user does.
     Private Shared Sub typeLine(ByVal m As frmMain, ByVal addr1 As String, ByVal addr2 As String)
-        Dim homes As DataTable = m.grdHomes.DataSource
-        Dim row As DataRow = homes.NewRow()
-        row("addr1") = addr1
-        row("addr2") = addr2
-        homes.Rows.Add(row)
+        m.cmdAddLine.PerformClick()
+        m.grdHomes.EditingControl.Text = addr1
+        m.grdHomes.CurrentCell = m.grdHomes.CurrentRow.Cells("addr2")
+        m.grdHomes.BeginEdit(True)
+        m.grdHomes.EditingControl.Text = addr2
     End Sub
 
     Private Shared Function lines(ByVal terrNum As String) As String()
@@ -50,7 +50,7 @@ Public Class SheetTests
             confirm = True
             m.cmdDeleteLine.PerformClick()
             Assert.Equal({"1.1 1A Elm", "2.1 9 Oak"}, lines("1"))
-            Assert.Equal(1, m.grdHomes.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Assert.Equal(1, m.grdHomes.Rows.Count)
             Assert.Empty(d.Messages)
         End Using
     End Sub
