@@ -16,4 +16,7 @@ while IFS= read -r -d '' -n 1 -t 30 c <&3; do
 done
 printf '%s\n' "$reply"
 printf '<ACK>' >&3
+# The window closes the connection, then starts listening anew.
+cat <&3 >/dev/null 2>&1 || true
 exec 3>&-
+sleep 1
