@@ -15,17 +15,23 @@ Public Class StartTests
 
     <Fact>
     Public Sub MainReadsSettingsWritesDefaultsOnFirstRunAndOpensTheMainWindow()
-        ' The user's own settings are put back afterwards.
+        ' The key is put back as it was: missing, or with the values it held, whichever they are.
         Dim own As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\TerrOrg")
-        Dim saved() As Object = If(own Is Nothing, Nothing, {own.GetValue("Language"), own.GetValue("SaveData"), own.GetValue("OpenSortNumeric")})
+        Dim saved As New Dictionary(Of String, Object)
+        If own IsNot Nothing Then
+            For Each name As String In own.GetValueNames()
+                saved(name) = own.GetValue(name)
+            Next
+        End If
         Try
             startTwice()
         Finally
-            If saved IsNot Nothing Then
+            Registry.CurrentUser.DeleteSubKeyTree("Software\TerrOrg", False)
+            If own IsNot Nothing Then
                 own = Registry.CurrentUser.CreateSubKey("Software\TerrOrg")
-                own.SetValue("Language", saved(0))
-                own.SetValue("SaveData", saved(1))
-                own.SetValue("OpenSortNumeric", saved(2))
+                For Each value As KeyValuePair(Of String, Object) In saved
+                    own.SetValue(value.Key, value.Value)
+                Next
             End If
         End Try
     End Sub
