@@ -145,6 +145,7 @@ Partial Class frmMain
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.grdHomes.AllowUserToAddRows = False
+        Me.grdHomes.AllowUserToDeleteRows = False
         Me.grdHomes.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdHomes.Location = New System.Drawing.Point(12, 92)
         Me.grdHomes.Name = "grdHomes"

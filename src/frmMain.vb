@@ -63,7 +63,7 @@ Public Class frmMain
                 terrSheets = terr.setupTerrStruc(shownTerr).TerrSheets
                 homes = home.getHomesSheet(shownTerr, sheetNum).Tables("Default")
             End If
-            grdHomes.DataSource = homes
+            grdHomes.DataSource = If(homes Is Nothing, Nothing, New SheetView(homes, grdHomes))
             showSheetState()
         Catch
             MsgBox("ERROR: frmMain.loadSheet: " & Err.Description, MsgBoxStyle.Critical)
@@ -108,7 +108,7 @@ Public Class frmMain
         If homes Is Nothing Then Exit Sub
         Try
             grdHomes.EndEdit()
-            BindingContext(homes).EndCurrentEdit()
+            BindingContext(grdHomes.DataSource).EndCurrentEdit()
             If homes.GetChanges() Is Nothing Then Exit Sub
             Dim home As New clsHome
             For Each row As DataRow In homes.Rows
@@ -158,8 +158,10 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdAddLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddLine.Click
-        homes.Rows.Add(homes.NewRow())
-        grdHomes.CurrentCell = grdHomes.Rows(grdHomes.Rows.Count - 1).Cells("addr1")
+        Dim row As DataRow = homes.NewRow()
+        homes.Rows.Add(row)
+        ' A sorted grid shows the new line where its order puts it, not always last.
+        grdHomes.CurrentCell = grdHomes.Rows(CType(grdHomes.DataSource, SheetView).indexOf(row)).Cells("addr1")
         grdHomes.BeginEdit(True)
     End Sub
 
@@ -183,6 +185,46 @@ Public Class frmMain
             MsgBox("ERROR: frmMain.cmdDeleteLine_Click: " & Err.Description, MsgBoxStyle.Critical)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The shown sheet as the grid binds it. Mono's grid rebuilds its rows when an edit moves a line
+    ''' in a sorted sheet, in the middle of the edit, and then writes into another line or fails. Its
+    ''' rows read the view by position, so a moved line needs only a repaint; the cursor follows it.
+    ''' </summary>
+    Private Class SheetView
+        Inherits DataView
+        Private ReadOnly grid As DataGridView
+
+        Public Sub New(ByVal table As DataTable, ByVal grid As DataGridView)
+            MyBase.New(table)
+            Me.grid = grid
+        End Sub
+
+        Protected Overrides Sub OnListChanged(ByVal e As System.ComponentModel.ListChangedEventArgs)
+            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemMoved Then
+                Dim line As DataRow = Me(e.NewIndex).Row
+                Dim oldIndex As Integer = e.OldIndex
+                grid.BeginInvoke(New MethodInvoker(Sub() showLine(line, oldIndex)))
+                e = New System.ComponentModel.ListChangedEventArgs(System.ComponentModel.ListChangedType.ItemChanged, e.NewIndex)
+            End If
+            MyBase.OnListChanged(e)
+        End Sub
+
+        ' Once the grid is idle, a cursor still on the line's old place moves with the line.
+        Private Sub showLine(ByVal line As DataRow, ByVal oldIndex As Integer)
+            If grid.DataSource IsNot Me OrElse grid.CurrentCell Is Nothing OrElse grid.CurrentCell.RowIndex <> oldIndex Then Exit Sub
+            Dim i As Integer = indexOf(line)
+            If i >= 0 Then grid.CurrentCell = grid.Rows(i).Cells(grid.CurrentCell.ColumnIndex)
+        End Sub
+
+        ' The grid row that shows a line: the grid's rows read the view by position.
+        Public Function indexOf(ByVal line As DataRow) As Integer
+            For i As Integer = 0 To Count - 1
+                If Me(i).Row Is line Then Return i
+            Next
+            Return -1
+        End Function
+    End Class
 
     '------------------------------------------------------------
     '---The menu

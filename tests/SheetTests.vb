@@ -6,6 +6,9 @@ Public Class SheetTests
     Private Shared Sub typeLine(ByVal m As frmMain, ByVal addr1 As String, ByVal addr2 As String)
         m.cmdAddLine.PerformClick()
         m.grdHomes.EditingControl.Text = addr1
+        m.grdHomes.EndEdit()
+        ' What the window does once idle, before the user's next key.
+        Application.DoEvents()
         m.grdHomes.CurrentCell = m.grdHomes.CurrentRow.Cells("addr2")
         m.grdHomes.BeginEdit(True)
         m.grdHomes.EditingControl.Text = addr2
@@ -40,17 +43,28 @@ Public Class SheetTests
             Assert.Equal({"1.1 1 Elm", "1.2 2 Elm", "2.1 9 Oak"}, lines("1"))
             Assert.Equal(2, New clsHome().getHomesSheet("1", 1).Tables("Default").Rows.Count)
 
-            CType(m.grdHomes.DataSource, DataTable).Rows(0)("addr1") = "1A Elm"
+            CType(m.grdHomes.DataSource, DataView).Table.Rows(0)("addr1") = "1A Elm"
             m.cmdSave.PerformClick()
             Assert.Equal({"1.1 1A Elm", "1.2 2 Elm", "2.1 9 Oak"}, lines("1"))
 
             m.grdHomes.CurrentCell = m.grdHomes.Rows(1).Cells("addr1")
+            ' The grid's own Delete key removes no line.
+            m.grdHomes.Rows(1).Selected = True
+            GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.grdHomes, {New KeyEventArgs(Keys.Delete)})
+            Assert.Equal(2, m.grdHomes.Rows.Count)
             m.cmdDeleteLine.PerformClick()
             Assert.Equal(3, lines("1").Length)
             confirm = True
             m.cmdDeleteLine.PerformClick()
             Assert.Equal({"1.1 1A Elm", "2.1 9 Oak"}, lines("1"))
             Assert.Equal(1, m.grdHomes.Rows.Count)
+
+            ' On a sorted sheet the new line shows first; what is typed goes into it, not the last.
+            m.grdHomes.Sort(m.grdHomes.Columns("addr1"), ComponentModel.ListSortDirection.Ascending)
+            typeLine(m, "3 Elm", "Oak St")
+            m.cmdSave.PerformClick()
+            Assert.Equal({"1.1 1A Elm", "1.2 3 Elm", "2.1 9 Oak"}, lines("1"))
+            Assert.Equal({"Elm St", "Oak St"}, New clsHome().getHomesSheet("1", 1).Tables("Default").Rows.Cast(Of DataRow).Select(Function(r) rn(r("addr2"))))
             Assert.Empty(d.Messages)
         End Using
     End Sub
