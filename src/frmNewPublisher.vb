@@ -344,7 +344,9 @@ Public Class frmNewPublisher
         '//Updated:  Sep 7 2009
         Dim dsPublisher As DataSet
         Dim stuPublisher As New clsPublisher
+        Dim shownId As Integer
         Try
+            If publisherArray IsNot Nothing Then shownId = publisherArray(Slider1.Value).publisher_Id
             dsPublisher = stuPublisher.getAllPublishers(False)
             If dsPublisher.Tables("Default").Rows.Count > 0 Then
                 ' ReDim without Preserve, so the array is rebuilt from scratch and matches the
@@ -362,8 +364,10 @@ Public Class frmNewPublisher
                 Case Is > 0
                     Slider1.Minimum = 0
                     Slider1.Maximum = dsPublisher.Tables("Default").Rows.Count - 1
-                    ' Slider1.Value is not reset here, so after a rebuild the thumb stays at its
-                    ' old index, which may now hold a different publisher.
+                    ' After a rebuild the thumb moves to the shown publisher's place in the new order.
+                    For i As Integer = 0 To Slider1.Maximum
+                        If publisherArray(i).publisher_Id = shownId Then Slider1.Value = i
+                    Next i
                     Slider1.Text = publisherArray(Slider1.Value).publisher_Name
                     ToolTip1.SetToolTip(Slider1, publisherArray(Slider1.Value).publisher_Name)
                 Case 0

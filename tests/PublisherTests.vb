@@ -59,4 +59,27 @@ Public Class PublisherTests
         Assert.Equal("555-0101", New clsPublisher().setupPubStruc(ann).publisherPhone)
     End Sub
 
+    <Fact>
+    Public Sub ARenameThatMovesAPublisherInNameOrderKeepsLaterSavesOnThatPublisher()
+        fresh()
+        newPublisher("Anna", "Berger")
+        Dim carlos As Integer = newPublisher("Carlos", "Diaz")
+        Dim eva As Integer = newPublisher("Eva", "Zimmer")
+        openMode2 = "edit"
+        Using d As New Dialogs, f As New frmNewPublisher
+            f.Show()
+            f.Slider1.Value = 2
+            f.txtPubLastName.Text = "Adler"
+            f.cmdUpdate.PerformClick()
+            Assert.Equal(CStr(eva), f.lblPubId.Text)
+            f.txtPubCity.Text = "Hilltown"
+            f.cmdUpdate.PerformClick()
+            Assert.Equal({"Publisher Eva Adler was updated successfully.", "Publisher Eva Adler was updated successfully."}, d.Messages)
+        End Using
+        Assert.Equal("Diaz, Carlos", New clsPublisher().setupPubStruc(carlos).publisherFullName)
+        Dim renamed As clsPublisher.Publisher = New clsPublisher().setupPubStruc(eva)
+        Assert.Equal("Adler, Eva", renamed.publisherFullName)
+        Assert.Equal("Hilltown", renamed.publisherCity)
+    End Sub
+
 End Class
