@@ -148,39 +148,48 @@ Public Class AsynchronousSocketListener
         Dim state As StateObject = CType(ar.AsyncState, StateObject)
         Dim handler As Socket = state.workSocket
 
-        ' Read data from the client socket. 
-        Dim bytesRead As Integer = handler.EndReceive(ar)
+        ' A failed read or request is shown in the window and ends this connection; it must not
+        ' escape this thread-pool callback.
+        Try
+            ' Read data from the client socket. 
+            Dim bytesRead As Integer = handler.EndReceive(ar)
 
-        If bytesRead > 0 Then
-            ' There  might be more data, so store the data received so far.
-            state.sb.Append(Encoding.ASCII.GetString(state.buffer, 0, bytesRead))
+            If bytesRead > 0 Then
+                ' There  might be more data, so store the data received so far. The decoder
+                ' keeps a UTF-8 character that is split between two reads.
+                Dim chars(Encoding.UTF8.GetMaxCharCount(bytesRead)) As Char
+                state.sb.Append(chars, 0, state.decoder.GetChars(state.buffer, 0, bytesRead, chars, 0))
 
-            ' Check for end-of-file tag. If it is not there, read 
-            ' more data.
-            content = state.sb.ToString()
-            If content.IndexOf("<ACK>") > -1 Then
-                handler.Shutdown(SocketShutdown.Both)
-                handler.Close()
-                NotifyUI("ACK Read bytes from socket. ")
-            ElseIf content.IndexOf("<EOF>") > -1 Then
-                ' All the data has been read from the 
-                ' client. Send the reply.
-                Send(handler, setOutGoingData(content))
+                ' Check for end-of-file tag. If it is not there, read 
+                ' more data.
+                content = state.sb.ToString()
+                If content.IndexOf("<ACK>") > -1 Then
+                    handler.Shutdown(SocketShutdown.Both)
+                    handler.Close()
+                    NotifyUI("ACK Read bytes from socket. ")
+                ElseIf content.IndexOf("<EOF>") > -1 Then
+                    ' All the data has been read from the 
+                    ' client. Send the reply.
+                    Send(handler, setOutGoingData(content))
 
-                ' keep connection open waiting for ACK, Happens normally on new create territory
-                handler.BeginReceive(state.buffer, 0, 1024, SocketFlags.None, _
+                    ' keep connection open waiting for ACK, Happens normally on new create territory
+                    handler.BeginReceive(state.buffer, 0, 1024, SocketFlags.None, _
+                        AddressOf ReadCallback, state)
+                Else
+                    ' Not all data received. Get more.
+                    handler.BeginReceive(state.buffer, 0, 1024, SocketFlags.None, _
                     AddressOf ReadCallback, state)
-            Else
-                ' Not all data received. Get more.
-                handler.BeginReceive(state.buffer, 0, 1024, SocketFlags.None, _
-                AddressOf ReadCallback, state)
+                End If
             End If
-        End If
+        Catch ex As Exception
+            NotifyUI(ex.ToString())
+            handler.Close()
+        End Try
     End Sub 'ReadCallback
 
     Private Sub Send(ByVal handler As Socket, ByVal data As String)
-        ' Convert the string data to byte data using ASCII encoding.
-        Dim byteData As Byte() = Encoding.ASCII.GetBytes(data)
+        ' Convert the string data to byte data using UTF-8 encoding, which keeps accented letters.
+        Dim byteData As Byte() = Encoding.UTF8.GetBytes(data)
 
         ' Begin sending the data to the remote device.
         handler.BeginSend(byteData, 0, byteData.Length, SocketFlags.None, _

@@ -12,4 +12,6 @@ Public Class StateObject
     Public buffer(BufferSize) As Byte
     ' Received data string.
     Public sb As New StringBuilder
+    ' Turns the received bytes into text as UTF-8.
+    Public decoder As Decoder = Encoding.UTF8.GetDecoder()
 End Class

@@ -153,6 +153,8 @@ Public Class clsCheckIn
             cn.Close()
         Catch ex As Exception
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Sub
 

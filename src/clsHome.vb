@@ -26,6 +26,8 @@ Public Class clsHome
             ' Every method rethrows as error 999 with the original message. The original exception
             ' type is not kept.
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     Private Function createHomesIdKey() As Boolean
@@ -45,6 +47,8 @@ Public Class clsHome
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -63,6 +67,8 @@ Public Class clsHome
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     Private Function createHomesRowType() As Boolean
@@ -82,6 +88,8 @@ Public Class clsHome
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -120,6 +128,8 @@ Public Class clsHome
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     Public Function getOneHomes(ByVal terrNum As String) As DataSet
@@ -136,6 +146,8 @@ Public Class clsHome
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     Public Function getHomesSheet(ByVal terrNum As String, ByVal sheetnum As Integer) As DataSet
@@ -153,6 +165,8 @@ Public Class clsHome
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -181,6 +195,8 @@ Public Class clsHome
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     Public Function deleteHome(ByVal terrNum As String, ByVal sheetNum As Integer, ByVal lineNum As Integer) As Boolean
@@ -194,6 +210,8 @@ Public Class clsHome
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 

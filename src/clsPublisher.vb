@@ -63,6 +63,8 @@ Public Class clsPublisher
             setupPubStruc = pub
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     ''' <summary>
@@ -88,6 +90,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     ''' <summary>
@@ -113,6 +117,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     ''' <summary>
@@ -139,6 +145,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     ''' <summary>
@@ -155,13 +163,15 @@ Public Class clsPublisher
             cmd.Parameters.AddWithValue("?", publisherId)
             rdr = cmd.ExecuteReader()
             If rdr.Read() Then
-                getPubNameByPublisherId = rdr.Item("fullname")
+                getPubNameByPublisherId = rn(rdr.Item("fullname"))
             Else
                 getPubNameByPublisherId = "(Publisher Name not found, please get latest list of publishers)"
             End If
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -203,6 +213,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     Public Function updatePublisher(ByVal publisherId As Integer, ByVal pubFirstName As String, ByVal pubLastName As String, ByVal pubAddr1 As String, _
@@ -249,6 +261,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     ''' <summary>
@@ -271,6 +285,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     Public Function deletePublisher(ByVal publisherId As Integer) As Boolean
@@ -293,6 +309,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -333,6 +351,8 @@ Public Class clsPublisher
 
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -357,6 +377,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -376,6 +398,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     ''' <summary>
@@ -398,6 +422,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -487,6 +513,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
     Private Function createPublishersMobileDeviceId() As Boolean
@@ -507,6 +535,8 @@ Public Class clsPublisher
             cn.Close()
         Catch
             Err.Raise(999, , Err.Description)
+        Finally
+            cn.Close()
         End Try
     End Function
 

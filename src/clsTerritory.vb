@@ -74,6 +74,8 @@ Public Class clsTerritory
             ' Any failure, including one from opening the connection, is raised again as error 999
             ' that keeps only the original message.
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
 
@@ -113,6 +115,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -149,6 +153,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -194,6 +200,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -220,6 +228,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
 
@@ -250,6 +260,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -299,6 +311,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -337,6 +351,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -377,6 +393,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -425,6 +443,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
 
         End Try
 
@@ -483,6 +503,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
 
         End Try
 
@@ -516,6 +538,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
 
         End Try
 
@@ -549,6 +573,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
 
         End Try
 
@@ -590,6 +616,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
 
         End Try
 
@@ -636,6 +664,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -684,6 +714,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -767,6 +799,8 @@ Public Class clsTerritory
 
         Catch
             Err.Raise(999, Description:=Err.Description)
+        Finally
+            cn.Close()
 
         End Try
 

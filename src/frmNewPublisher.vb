@@ -355,7 +355,7 @@ Public Class frmNewPublisher
             End If
             For i As Integer = 0 To dsPublisher.Tables("Default").Rows.Count - 1
                 publisherArray(i).publisher_Id = dsPublisher.Tables("Default").Rows(i)("publisherId")
-                publisherArray(i).publisher_Name = dsPublisher.Tables("Default").Rows(i)("fullname")
+                publisherArray(i).publisher_Name = rn(dsPublisher.Tables("Default").Rows(i)("fullname"))
             Next i
             ' This branches on the last index, not the row count. For example, 5 rows give Maximum
             ' = 4, so positions 0..4 map to publisherArray(0..4). A result of 0 means exactly one

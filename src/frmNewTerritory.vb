@@ -68,14 +68,15 @@ Public Class frmNewTerritory
             cmdCreate.Text = "Update"
 
         Catch
-            ' Any failure while loading is only reported, and the form stays open with whatever
-            ' fields were filled so far.
+            ' Any failure while loading is reported, and the form stays open with whatever
+            ' fields were filled so far; Update is off, so they cannot overwrite the territory.
             MsgBox("ERROR: frmNewTerritory.loadTerritoryData: " & Err.Description, MsgBoxStyle.Critical)
+            cmdCreate.Enabled = False
         End Try
     End Sub
     Private Sub cmdChoose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChoose.Click
         '----->> OPEN DIALOG BOX
-        dlgOpenImage.ShowDialog()
+        If dlgOpenImage.ShowDialog() <> DialogResult.OK Then Exit Sub
         txtTerritoryImage.Text = dlgOpenImage.FileName
         terImage = dlgOpenImage.FileName
         '<<------

@@ -41,6 +41,7 @@ Public Class frmPicture
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
         ' this prints the graphic; under Mono a preview leaves its own controller on pd, so the
         ' printer's is put back first
+        If Me.imgTerr.Image Is Nothing Then Exit Sub
         Me.pd.PrintController = New Printing.StandardPrintController()
         Me.pd.Print()
     End Sub
@@ -48,6 +49,7 @@ Public Class frmPicture
     Private Sub cmdPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintPreview.Click
         ' The preview renders through pd, so it raises the same QueryPageSettings and PrintPage
         ' handlers.
+        If Me.imgTerr.Image Is Nothing Then Exit Sub
         pl.Document = Me.pd
         pl.ShowDialog()
     End Sub

@@ -163,13 +163,14 @@ Public Class frmPrintTerritory
                         ' on the last line and its first record past the end, so a new block is
                         ' opened first.
                         If tagField = 24 Then
-                            setupCellpositioning(intNextPos, ndxRow, ndxCol, strSummary, Convert.ToString(dtrow.Item("terrNum")), "", "")
-                            ' Block 1 again means the four blocks of the current page are used.
-                            If intNextPos = 2 And ndxRow = 9 And ndxCol = 1 Then
+                            ' Block 1 next means the four blocks of the current page are used, so
+                            ' the page is printed first and the new block starts the next page.
+                            If intNextPos = 1 Then
                                 printExcel()
                                 closeExcel()
                                 openExcel()
                             End If
+                            setupCellpositioning(intNextPos, ndxRow, ndxCol, strSummary, Convert.ToString(dtrow.Item("terrNum")), "", "")
                             tagField = 1
                         End If
                         ' In compact mode each sheet starts with a blackened separator row whose
@@ -213,9 +214,10 @@ Public Class frmPrintTerritory
                     End If
                 Next ttlRows
 
-                ' A partly filled page is printed here. A full page was already printed inside the
-                ' loop when intNextPos returned to 1.
-                If intNextPos <> 1 Then
+                ' A partly filled page is printed here, including one whose fourth block is partly
+                ' used (tagField not back at 1). A page printed inside the loop left intNextPos
+                ' and tagField both at 1.
+                If intNextPos <> 1 Or tagField <> 1 Then
                     printExcel()
                 End If
                 closeExcel()
@@ -226,6 +228,9 @@ Public Class frmPrintTerritory
 
         Catch
             MsgBox("ERROR: frmPrintTerritory.prtHomesQuery: Error Printing.  You must have excel installed in order to print.  If not " & Err.Description, MsgBoxStyle.Critical)
+            If oldCI IsNot Nothing Then setPrevCulture()
+        Finally
+            cn.Close()
         End Try
 
     End Sub

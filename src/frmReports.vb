@@ -177,6 +177,8 @@ Public Class frmReports
             cn.Close()
         Catch
             MsgBox("ERROR: frmReports.showTerritories: " & Err.Description, MsgBoxStyle.Critical)
+        Finally
+            cn.Close()
         End Try
     End Sub
 
@@ -201,6 +203,8 @@ Public Class frmReports
             cn.Close()
         Catch
             MsgBox("ERROR: frmReports.showPublishers: " & Err.Description, MsgBoxStyle.Critical)
+        Finally
+            cn.Close()
         End Try
     End Sub
 

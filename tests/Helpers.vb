@@ -13,6 +13,8 @@ Public Module TestDb
 
     Public Sub fresh(Optional ByVal lang As String = "English")
         If cn IsNot Nothing Then cn.Close()
+        ' An error raised in an earlier test is not left for a message that shows Err.Description.
+        Err.Clear()
         language = lang
         savedata = True
         OpenSortNumeric = False

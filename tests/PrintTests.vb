@@ -79,4 +79,43 @@ Public Class PrintTests
         Assert.DoesNotContain("201 Oak", allBut)
     End Sub
 
+    <Fact>
+    Public Sub CompactModePrintsEveryPageWithItsHeaderAndALastPageEndingInTheFourthBlock()
+        fresh()
+        newTerritory("1")
+        ' Sheet 1 leaves the first page's fourth block one line short; sheet 2 ends in the second
+        ' page's fourth block.
+        sql("WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 91) " &
+            "INSERT INTO Homes (terrNum, sheetNum, lineNum, addr1) SELECT '1', s.num, n.i, s.num || '-' || n.i " &
+            "FROM n, (SELECT 1 AS num UNION SELECT 2) s WHERE s.num = 1 OR n.i <= 70")
+        openTerrName = "1"
+        Dim pages() As String = print(Sub(f) f.chkCompactMode.Checked = True).Split({"---- terrprte.xls ----"}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Equal(2, pages.Length)
+        Assert.Contains("R64C7 1-91", pages(0))
+        Assert.Contains("R2C2 --ALL--", pages(1))
+        Assert.Contains("R43C7 2-70", pages(1))
+    End Sub
+
+    <Fact>
+    Public Sub AMissingTemplateIsReportedAndGivesBackTheCultureAndTheConnection()
+        twoSheets()
+        Dim template As String = IO.Path.Combine(Application.StartupPath, "terrprte.xls")
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        IO.File.Move(template, template & ".away")
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Using d As New Dialogs, f As New frmPrintTerritory
+                f.Show()
+                f.cmdYes.PerformClick()
+                Assert.StartsWith("ERROR: frmPrintTerritory.prtHomesQuery", d.Text)
+            End Using
+            Assert.Equal("de-DE", Threading.Thread.CurrentThread.CurrentCulture.Name)
+            cn.Open()
+            cn.Close()
+        Finally
+            IO.File.Move(template & ".away", template)
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
 End Class

@@ -107,4 +107,42 @@ Public Class StartTests
         Assert.Equal(2L, CLng(homes.Rows(1)("id")))
     End Sub
 
+    ' Each class's query fails on a table missing from the database and leaves the shared
+    ' connection closed, so that the next query can open it.
+    <Fact>
+    Public Sub AFailedQueryLeavesTheConnectionClosedForTheNextOne()
+        Dim failing As New Dictionary(Of String, Action) From {
+            {"Homes", Sub() Call New clsHome().getAllHomes()},
+            {"Territories", Sub() Call New clsTerritory().getAllTerritories()},
+            {"Publishers", Sub() Call New clsPublisher().getAllPublishers()}}
+        For Each query As KeyValuePair(Of String, Action) In failing
+            fresh()
+            sql("DROP TABLE " & query.Key)
+            Assert.ThrowsAny(Of Exception)(query.Value)
+            cn.Open()
+            cn.Close()
+        Next
+
+        fresh()
+        Using d As New Dialogs, f As New frmReports
+            f.Show()
+            sql("DROP TABLE Publishers")
+            f.optPub.Checked = True
+            Assert.StartsWith("ERROR: frmReports.showPublishers", d.Text)
+        End Using
+        cn.Open()
+        cn.Close()
+
+        fresh()
+        Dim ann As Integer = newPublisher("Ann", "Smith")
+        newTerritory("1")
+        Call New clsPublisher().setPublisherMobileDeviceId(ann, "DEV1")
+        Call New clsTerritory().checkOutTerrFromMobileDevice("1", ann, "DEV1")
+        Dim back As String = datasetToXml(New clsHome().getOneHomes("1"))
+        sql("DROP TABLE Homes")
+        Assert.ThrowsAny(Of Exception)(Sub() Call New clsCheckIn().checkInTerrFromMobileDevice("1", ann, "DEV1", back))
+        cn.Open()
+        cn.Close()
+    End Sub
+
 End Class

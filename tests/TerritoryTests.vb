@@ -105,6 +105,40 @@ Public Class TerritoryTests
             f.updateTerritoryPicture(second)
         End Using
         Assert.Equal(second, New clsTerritory().setupTerrStruc("1").TerrImage)
+        ' With no picture, Print has nothing to print.
+        newTerritory("2")
+        openTerrName = "2"
+        Using f As New frmPicture
+            f.Show()
+            f.cmdPrint.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditShowsANamelessPublisherKeepsThePictureOnACancelledChoiceAndLocksUpdateWhenLoadingFails()
+        fresh()
+        Call New clsTerritory().createTerritory("1", "Hill", "", "", "", "map.png")
+        Dim ann As Integer = newPublisher("Ann", "Smith")
+        Call New clsTerritory().checkOutTerritory("1", ann, Today)
+        ' An older row may hold no first name.
+        sql("UPDATE Publishers SET publisherFirstName = NULL")
+        Using d As New Dialogs(Sub(dlg) dlg.DialogResult = DialogResult.Cancel), f As New frmNewTerritory
+            f.TerritoryNumber = "1"
+            f.Show()
+            f.cmdChoose.PerformClick()
+            Assert.Equal("map.png", f.txtTerritoryImage.Text)
+            f.cmdCreate.PerformClick()
+            Assert.Equal({"Territory 1 was updated successfully."}, d.Messages)
+        End Using
+        Assert.Equal("map.png", New clsTerritory().setupTerrStruc("1").TerrImage)
+
+        sql("DROP TABLE Publishers")
+        Using d As New Dialogs, f As New frmNewTerritory
+            f.TerritoryNumber = "1"
+            f.Show()
+            Assert.StartsWith("ERROR: frmNewTerritory.loadTerritoryData", d.Text)
+            Assert.False(f.cmdCreate.Enabled)
+        End Using
     End Sub
 
 End Class

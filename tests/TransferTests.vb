@@ -95,7 +95,7 @@ Public Class TransferTests
 
     ' Sends one message as the Pocket PC does and reads the reply, while the window's messages run.
     Private Shared Function exchange(ByVal client As TcpClient, ByVal message As String) As String
-        Dim bytes() As Byte = Text.Encoding.ASCII.GetBytes(message)
+        Dim bytes() As Byte = Text.Encoding.UTF8.GetBytes(message)
         client.GetStream().Write(bytes, 0, bytes.Length)
         Dim reply As New Text.StringBuilder
         Dim buffer(1023) As Byte
@@ -106,7 +106,7 @@ Public Class TransferTests
                 Application.DoEvents()
             Loop
             If Not read.IsCompleted OrElse read.Result = 0 Then Exit Do
-            reply.Append(Text.Encoding.ASCII.GetString(buffer, 0, read.Result))
+            reply.Append(Text.Encoding.UTF8.GetString(buffer, 0, read.Result))
         Loop
         Return reply.ToString()
     End Function
@@ -121,20 +121,36 @@ Public Class TransferTests
     <Fact>
     Public Sub TheTransferWindowAnswersOverTcpAndListensAgainAfterAck()
         setup()
+        Call New clsHome().saveHome("2", 1, 1, "1 Peña", "Elm St", "", "", "")
+        ask("<ASSIGNPUB><" & ann & "><DEV1>")
+        ask("<CHECKOUT><DEV1><" & ann & "><2>")
         Using d As New Dialogs, f As New frmTransfer
             f.Show()
             Assert.Equal("127.0.0.1", f.cmbIpAddress.Text)
             Dim waiting As Integer = f.lstStatus.Items.Cast(Of String).Count(Function(s) s.StartsWith("Waiting"))
-            For round As Integer = 1 To 2
-                Using client As New TcpClient("127.0.0.1", 11000)
-                    Dim r As String = exchange(client, "<CHECKCONN><EOF>")
-                    Assert.Equal("<CONNOK><EOF>", r)
-                    Dim ack() As Byte = Text.Encoding.ASCII.GetBytes("<ACK>")
-                    client.GetStream().Write(ack, 0, ack.Length)
-                    waitFor(f, waiting + round)
-                End Using
-            Next
+            ' One connection a request, each ended by the device's ACK.
+            Dim talk = Function(message As String) As String
+                           Using client As New TcpClient("127.0.0.1", 11000)
+                               Dim r As String = exchange(client, message & "<EOF>")
+                               Dim ack() As Byte = Text.Encoding.ASCII.GetBytes("<ACK>")
+                               client.GetStream().Write(ack, 0, ack.Length)
+                               waiting += 1
+                               waitFor(f, waiting)
+                               Return r
+                           End Using
+                       End Function
+            Assert.Equal("<CONNOK><EOF>", talk("<CHECKCONN>"))
+            ' Accented letters go both ways.
+            Dim homes As DataSet = xmlToDataset(talk("<GETONEHOMES><2>").Replace("<EOF>", ""))
+            Assert.Equal("1 Peña", homes.Tables("Default").Rows(0)("addr1"))
+            homes.Tables("Default").Rows(1)("comments") = "perro en el jardín"
+            Assert.Equal("<CHECKINOK><EOF>", talk("<CHECKIN><DEV1><" & ann & "><2>" & datasetToXml(homes)))
+            Assert.Equal("perro en el jardín", New clsHome().getOneHomes("2").Tables("Default").Rows(1)("comments"))
             Assert.Contains("ACK Read bytes from socket. ", f.lstStatus.Items.Cast(Of String))
+            ' A request that fails ends its connection unanswered, and the program goes on.
+            Using client As New TcpClient("127.0.0.1", 11000)
+                Assert.Equal("", exchange(client, "<ASSIGNPUB><x><DEV1><EOF>"))
+            End Using
             Assert.Empty(d.Messages)
         End Using
     End Sub
