@@ -171,6 +171,8 @@ Public Class AsynchronousSocketListener
                     ' All the data has been read from the 
                     ' client. Send the reply.
                     Send(handler, setOutGoingData(content))
+                    ' The request is answered; only the ACK is read from here on.
+                    state.sb.Length = 0
 
                     ' keep connection open waiting for ACK, Happens normally on new create territory
                     handler.BeginReceive(state.buffer, 0, 1024, SocketFlags.None, _
@@ -180,6 +182,9 @@ Public Class AsynchronousSocketListener
                     handler.BeginReceive(state.buffer, 0, 1024, SocketFlags.None, _
                     AddressOf ReadCallback, state)
                 End If
+            Else
+                ' The client closed its side.
+                handler.Close()
             End If
         Catch ex As Exception
             NotifyUI(ex.ToString())

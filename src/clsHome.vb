@@ -109,7 +109,8 @@ Public Class clsHome
             End If
         End If
         If Not checkHomesRowType() Then
-            If createHomesRowType() Then
+            ' A failure on the id column above stays False.
+            If createHomesRowType() And fixHomesTable Then
                 fixHomesTable = True
             Else
                 fixHomesTable = False

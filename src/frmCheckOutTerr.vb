@@ -216,7 +216,7 @@ Public Class frmCheckOutTerr
                 Me.Text = "Check-Out Territorio"
                 Frame1.Text = "Selecione el territorio y el publicador"
                 lblTerritory.Text = "Territorio"
-                lblPublisher.Text = "Publisher"
+                lblPublisher.Text = "Publicador"
                 cmdCheckOut.Text = "Check-Out"
                 cmdCancel.Text = "Cancelar"
                 chkOvrChkDate.Text = "Cambiar fecha de check-out:"

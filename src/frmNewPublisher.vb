@@ -30,10 +30,8 @@ Public Class frmNewPublisher
         Try
             'validate publisher fields
             If validatePublisherFields = True Then 'Fields are all filled in create new publisher
-                ' Me.Close runs even when createPublisher reports failure or shows an error, so
-                ' the form is dismissed either way.
-                createPublisher()
-                Me.Close()
+                ' The form closes only once the publisher is created; otherwise what was typed stays.
+                If createPublisher() Then Me.Close()
             End If
         Catch
             MsgBox("ERROR: frmNewPublisher.cmdNew_Click: " & Err.Description, MsgBoxStyle.Critical)
@@ -223,7 +221,7 @@ Public Class frmNewPublisher
             MsgBox("ERROR: frmNewPublisher.validatePublisherFields: " & Err.Description, MsgBoxStyle.Critical)
         End Try
     End Function
-    Private Sub createPublisher()
+    Private Function createPublisher() As Boolean
         '//VB6 Code Framework Guru 
         '//Name:     createPublisher
         '//Purpose:  Calls function to create a publisher
@@ -233,6 +231,7 @@ Public Class frmNewPublisher
         Try
             ' Field order must match the parameter order of clsPublisher.createPublisher.
             If stuPublisher.createPublisher(txtPubFirstName.Text, txtPubLastName.Text, txtPubAddr1.Text, txtPubAddr2.Text, txtPubCity.Text, txtPubState.Text, txtPubZip.Text, txtPubPhone.Text, txtPubFax.Text, txtPubEmail.Text, txtPubComments.Text) = True Then
+                createPublisher = True
                 Select Case language
                     Case "English"
                         MsgBox("Publisher " & txtPubFirstName.Text & " " & txtPubLastName.Text & " was created successfully.", MsgBoxStyle.Information)
@@ -245,7 +244,7 @@ Public Class frmNewPublisher
         Catch
             MsgBox("ERROR: frmNewPublisher.createPublisher: " & Err.Description, MsgBoxStyle.Critical)
         End Try
-    End Sub
+    End Function
     Private Sub deletePublisher(ByRef publisherId As Integer)
         '//VB6 Code Framework Guru 
         '//Name:     deletePublisher

@@ -92,13 +92,11 @@ Public Class frmNewTerritory
                     openTerrName = txtTerrNum.Text
                 End If
                 ' Reached only when validation passes. The form closes even if the save failed,
-                ' because those errors are caught and shown inside updateTerritory and
-                ' createNewTerritory.
+                ' because those errors are caught and shown inside updateTerritory.
                 Me.Close()
             End If
         Else
-            If validateInfo() = True Then
-                createNewTerritory()
+            If validateInfo() = True AndAlso createNewTerritory() Then
                 If chkOpen.CheckState = CheckState.Checked Then
                     openTerrName = txtTerrNum.Text
                 End If
@@ -173,12 +171,14 @@ Public Class frmNewTerritory
             Return False
         End If
     End Function
-    Private Sub createNewTerritory()
+    Private Function createNewTerritory() As Boolean
         Dim clsTerr As New clsTerritory
         Try
             ' The census date is passed as raw text and may be empty.
             If clsTerr.createTerritory(txtTerrNum.Text, txtTerrName.Text, txtTerrLocation.Text, txtTerrComments.Text, txtTerrCensusDate.Text, terImage) = True Then
-                ' A False result shows no message, and the caller still closes the form.
+                ' Only a created territory returns True; a False result shows no message and the
+                ' form stays open.
+                createNewTerritory = True
                 Select Case language
                     Case "English"
                         MsgBox("Territory " & txtTerrNum.Text & " was created successfully.", MsgBoxStyle.Information)
@@ -191,7 +191,7 @@ Public Class frmNewTerritory
         Catch
             MsgBox("ERROR: frmNewTerritory.createNewTerritory: " & Err.Description, MsgBoxStyle.Critical)
         End Try
-    End Sub
+    End Function
     Private Sub updateTerritory()
         Dim clsTerr As New clsTerritory
         Try

@@ -21,6 +21,7 @@ Public Class frmPicture
         ' GetBounds writes the image's own unit back into gu, and arguments run left to right, so
         ' the last gu carries that unit rather than Point.
         e.Graphics.DrawImage(Me.imgTerr.Image, CType(e.MarginBounds, RectangleF), b.GetBounds(gu), gu)
+        b.Dispose()
         e.HasMorePages = False
     End Sub
 
@@ -144,7 +145,8 @@ Public Class frmPicture
             Me.updateTerritoryPicture(strFileName)
 
             ' Cleared first so a file that fails to load leaves the box empty instead of the
-            ' previous picture.
+            ' previous picture, which is let go of so that its file is free.
+            If Me.imgTerr.Image IsNot Nothing Then Me.imgTerr.Image.Dispose()
             Me.imgTerr.Image = Nothing
 
             ' The path is already stored above; a failed load is skipped and the link still shows

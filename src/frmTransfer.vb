@@ -31,6 +31,7 @@ Public Class frmTransfer
             ' A missing value returns Nothing, which VB compares equal to "", so the box is left
             ' unchanged.
             ipAddress = key.GetValue("ipAddress")
+            key.Close()
             If ipAddress <> "" Then
                 cmbIpAddress.Text = ipAddress
             End If
@@ -68,6 +69,7 @@ Public Class frmTransfer
             If Not cmbIpAddress.Text Is Nothing Then
                 key.SetValue("ipAddress", cmbIpAddress.Text)
             End If
+            key.Close()
         Catch
             MsgBox("ERROR: frmTransfer.saveSettings: " & Err.Description, MsgBoxStyle.Critical)
         End Try
