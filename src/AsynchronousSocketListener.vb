@@ -19,9 +19,6 @@ Public Class AsynchronousSocketListener
     End Sub
 
     Public Sub StartListening(ByVal serverIp As String)
-        ' Data buffer for incoming data.
-        Dim bytes(1023) As Byte
-
         Dim ipHostInfo As System.Net.IPHostEntry = Dns.Resolve(Dns.GetHostName())
         Dim ipAddress As IPAddress = IPAddress.Parse(serverIp)
         Dim localEndPoint As New IPEndPoint(ipAddress, 11000)
@@ -79,7 +76,7 @@ Public Class AsynchronousSocketListener
         ' Create the state object.
         Dim state As New StateObject
         state.workSocket = handler
-        handler.BeginReceive(state.buffer, 0, 1024, SocketFlags.None, _
+        handler.BeginReceive(state.buffer, 0, StateObject.BufferSize, SocketFlags.None, _
             AddressOf ReadCallback, state)
     End Sub 'AcceptCallback
 
@@ -175,11 +172,11 @@ Public Class AsynchronousSocketListener
                     state.sb.Length = 0
 
                     ' keep connection open waiting for ACK, Happens normally on new create territory
-                    handler.BeginReceive(state.buffer, 0, 1024, SocketFlags.None, _
+                    handler.BeginReceive(state.buffer, 0, StateObject.BufferSize, SocketFlags.None, _
                         AddressOf ReadCallback, state)
                 Else
                     ' Not all data received. Get more.
-                    handler.BeginReceive(state.buffer, 0, 1024, SocketFlags.None, _
+                    handler.BeginReceive(state.buffer, 0, StateObject.BufferSize, SocketFlags.None, _
                     AddressOf ReadCallback, state)
                 End If
             Else
