@@ -52,7 +52,7 @@ Module Module1
 			'get registry settings
 			Const registryLoc As String = "Software\TerrOrg"
 			key = Registry.CurrentUser.OpenSubKey(registryLoc)
-			If key Is Nothing = True Then
+			If key Is Nothing Then
 				' On first run the key is created with defaults: language code 0, save data on,
 				' numeric sort off.
 				key = Registry.CurrentUser.CreateSubKey(registryLoc)

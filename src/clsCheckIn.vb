@@ -197,7 +197,7 @@ Public Class clsCheckIn
         Dim myPublisher As clsPublisher
         Dim strReturnCode As String
         Dim strReturnVal As String
-        Dim strCheckedOutStatus As String
+        Dim checkedOutStatus As Integer
 
         myTerritory = New clsTerritory
         myPublisher = New clsPublisher
@@ -209,9 +209,9 @@ Public Class clsCheckIn
             ' the one sent.
             If strReturnVal = mobileDeviceId Then '' the mobile device id matches
                 'if the territory is already checked in, then just return ALREADY CHECKED IN
-                strCheckedOutStatus = myTerritory.isTerrCheckedOut(terrnum)
+                checkedOutStatus = myTerritory.isTerrCheckedOut(terrnum)
                 ' -1 means the territory is already checked in.
-                If strCheckedOutStatus <> -1 Then ' The territory is checked out
+                If checkedOutStatus <> -1 Then ' The territory is checked out
                     'try to check in the territory
                     If myTerritory.checkInTerritory(terrnum, Date.Today) Then ' returns true if checked in.
                         ' Changes are applied only after the check-in succeeds. If they fail,

@@ -392,7 +392,7 @@ Public Class clsPublisher
             Dim q As String = "UPDATE Publishers SET mobileDeviceId = NULL WHERE mobileDeviceId = ?"
             cmd = New OleDbCommand(q, cn)
             cmd.Parameters.AddWithValue("?", If(mobileDeviceId, ""))
-            Dim iret As Integer = cmd.ExecuteNonQuery
+            cmd.ExecuteNonQuery()
             ' Always returns True once the statement runs, even if no row held the device.
             cleanMobileDeviceId = True
             cn.Close()

@@ -96,7 +96,7 @@ Public Class clsTerritory
 
 
         Dim myData As OleDbDataAdapter
-        Dim objData, myDs As DataSet
+        Dim objData As DataSet
         Dim strSql As String
 
         Try
@@ -108,8 +108,7 @@ Public Class clsTerritory
             myData = New OleDbDataAdapter(strSql, cn)
             objData = New DataSet()
             myData.Fill(objData, "Default")
-            myDs = objData
-            getAllTerritories = myDs
+            getAllTerritories = objData
 
             cn.Close()
 
@@ -134,7 +133,7 @@ Public Class clsTerritory
         ' ********************************************************************************
 
         Dim myData As OleDbDataAdapter
-        Dim objData, myDs As DataSet
+        Dim objData As DataSet
         Dim strSql As String
 
         Try
@@ -146,8 +145,7 @@ Public Class clsTerritory
             objData = New DataSet()
             myData.Fill(objData, "Default")
 
-            myDs = objData
-            getOneTerritory = myDs
+            getOneTerritory = objData
 
             cn.Close()
 
@@ -173,7 +171,7 @@ Public Class clsTerritory
 
 
         Dim myData As OleDbDataAdapter
-        Dim objData, myDs As DataSet
+        Dim objData As DataSet
         Dim strSql As String
 
         Try
@@ -193,8 +191,7 @@ Public Class clsTerritory
             myData = New OleDbDataAdapter(strSql, cn)
             myData.Fill(objData, "Default")
 
-            myDs = objData
-            getAllTerritoriesNumericOrder = myDs
+            getAllTerritoriesNumericOrder = objData
 
             cn.Close()
 
@@ -733,7 +730,7 @@ Public Class clsTerritory
         '  No -->  go ahead and checkout territory and return a success message
 
         Dim pubWithThisMobId As String
-        Dim terrCheckedOut As String
+        Dim terrCheckedOut As Integer
 
         Dim clsPubs As New clsPublisher
 
@@ -745,8 +742,7 @@ Public Class clsTerritory
             If pubWithThisMobId = mobileDeviceId Then
                 terrCheckedOut = isTerrCheckedOut(terrnum)
                 ' A territory held by the same publisher may be checked out again, which resets
-                ' its check-out date to today. Here terrCheckedOut is a String holding the integer
-                ' from isTerrCheckedOut, and it is compared as a number.
+                ' its check-out date to today.
                 If terrCheckedOut = -1 Or terrCheckedOut = publisherId Then
                     ' isTerrCheckedOut and checkOutTerritory each open and close the connection on
                     ' their own, so they run one after the other, not as a single statement.

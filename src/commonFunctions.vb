@@ -136,8 +136,7 @@ Module commonFunctions
             ' WriteSchema embeds the schema, so xmlToDataset and xmlToDataTable can rebuild column
             ' types and table names.
             ds.WriteXml(xmlTextWriter, XmlWriteMode.WriteSchema)
-            Dim strXmlData As String = stringWriter.ToString()
-            datasetToXml = strXmlData.ToString()
+            datasetToXml = stringWriter.ToString()
 
         Catch
             ' On failure the user sees a message box and the function returns Nothing.

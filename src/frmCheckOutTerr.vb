@@ -141,7 +141,6 @@ Public Class frmCheckOutTerr
         Dim terrNum As String
         Dim pubId As Integer
         Dim terr As clsTerritory.Territory
-        Dim ct As Date
 
         Try
             ' Get territory number, publisher Id and checkout date
@@ -165,9 +164,8 @@ Public Class frmCheckOutTerr
             ElseIf terr.CurrentPubId = 0 Then
                 ' The code treats a CurrentPubId of 0 as free; any other id is named below as the
                 ' current holder.
-                ct = DTcheckOutDate.Value
                 ' Check-out territory
-                If t.checkOutTerritory(terrNum, pubId, ct) Then
+                If t.checkOutTerritory(terrNum, pubId, DTcheckOutDate.Value) Then
                     returnStr = ""
                 Else
                     returnStr = "Error checking out Territory " & terrNum

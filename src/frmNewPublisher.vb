@@ -99,7 +99,6 @@ Public Class frmNewPublisher
         Try
             ' setLanguage must run before the mode toggles below, because it reads openMode2 to
             ' choose the window title. openMode2 therefore has to be set before the form loads.
-            Dim stuPublisher As New clsPublisher
             'Set up language
             setLanguage()
             'Toggle buttons depending on openmode
@@ -143,11 +142,9 @@ Public Class frmNewPublisher
         '//Purpose:  Runs whenever frmNewPublisher is closing
         '//Created:  Sep 5 2009
         '//Updated:  Sep 7 2009
-        Dim cancel As Short
         Dim YesNo As Short
         Dim msgSaveBeforeClose As String
         Try
-            cancel = eventArgs.Cancel
             ' Only edit mode prompts. In create mode, cmdNew_Click closes the form after creating,
             ' and no second question is asked.
             If openMode2 = "edit" Then
@@ -167,9 +164,7 @@ Public Class frmNewPublisher
                     Call cmdUpdate_Click(cmdUpdate, New System.EventArgs())
                 End If
             End If
-            ' This writes back the value read on entry, so this handler never cancels the close by
-            ' itself. The form closes whether the user answers Yes or No.
-            eventArgs.Cancel = cancel
+            ' The form closes whether the user answers Yes or No.
         Catch
             MsgBox("ERROR: frmNewPublisher.frmNewPublisher_Closing: " & Err.Description, MsgBoxStyle.Critical)
         End Try

@@ -63,11 +63,8 @@ Public Class frmPicture
         Dim terrData As clsTerritory.Territory = New clsTerritory.Territory
         Try
 
-            'declare the variable to represent the search term
-            Dim territoryView As String = Module1.openTerrName
-
             'get the current settings for the territory
-            terrData = terr.setupTerrStruc(territoryView)
+            terrData = terr.setupTerrStruc(Module1.openTerrName)
 
             'build our picture name
             terrPic = terrData.TerrImage
@@ -124,11 +121,7 @@ Public Class frmPicture
     Public Sub updateTerritoryPicture(ByRef strPicture As String)
         Dim terr As clsTerritory = New clsTerritory
         Try
-            'declare the variable to represent the search term
-            Dim territoryView As String = Module1.openTerrName
-
-
-            terr.updateTerritoryPicture(territoryView, strPicture)
+            terr.updateTerritoryPicture(Module1.openTerrName, strPicture)
         Catch
             MsgBox("ERROR: frmPicture.updateTerritoryPicture: " + Err.Description, MsgBoxStyle.Critical)
         End Try

@@ -35,8 +35,7 @@ Public Class frmPrintTerritory
         Dim myterr As New clsTerritory
 
         Try
-            Dim strTerrName As String = openTerrName
-            stuTerr = myterr.setupTerrStruc(strTerrName)
+            stuTerr = myterr.setupTerrStruc(openTerrName)
         Catch
             MsgBox("ERROR: frmPrintTerritory.setupTerritory: " & Err.Description, MsgBoxStyle.Critical)
         End Try

@@ -36,12 +36,9 @@ Public Class frmReports
             (ByVal sender As System.Object,
             ByVal e As System.EventArgs) _
                 Handles cmdPrintPreview.Click
-        ' p is a new local on every click, so a printer is built each time from the grid's current
-        ' contents, the form title and the user name.
-        Dim p As printer
-        If IsNothing(p) Then
-            p = New printer(Me.DataGridView1, Me.Text, gblUsername)
-        End If
+        ' A printer is built on every click from the grid's current contents, the form title and
+        ' the user name.
+        Dim p As New printer(Me.DataGridView1, Me.Text, gblUsername)
         p.ShowPrintPreviewDialog()
 
     End Sub
@@ -49,10 +46,7 @@ Public Class frmReports
             (ByVal sender As System.Object,
             ByVal e As System.EventArgs) _
                 Handles cmdPrint.Click
-        Dim p As printer
-        If IsNothing(p) Then
-            p = New printer(Me.DataGridView1, Me.Text, gblUsername)
-        End If
+        Dim p As New printer(Me.DataGridView1, Me.Text, gblUsername)
         p.Print()
     End Sub
     Private Sub cmdExit_Click _
