@@ -73,9 +73,9 @@ Public Class clsCheckIn
         Dim dsHomes As DataSet
         Dim sSql As String
 
-        Dim terrname As String
-        Dim sheetname As String
-        Dim linename As String
+        Dim terrNum As String
+        Dim sheetNum As String
+        Dim lineNum As String
         Dim addr1 As String
         Dim addr2 As String
         Dim impTerrNum As String
@@ -86,10 +86,10 @@ Public Class clsCheckIn
         Dim dv As DataView
         Dim i As Integer
         Dim drv As DataRowView
-        Dim terrcomments As String
+        Dim comments As String
         Dim visit_date As String
         Dim visit_symbol As String
-        Dim impTerrComments As String
+        Dim impComments As String
         Dim impVisitDate As String
         Dim impVisitSymbol As String
 
@@ -114,7 +114,7 @@ Public Class clsCheckIn
                 impAddr2 = dsHomesImp.Tables("Default").Rows(i).Item("addr2").ToString
                 impVisitDate = dsHomesImp.Tables("Default").Rows(i).Item("v_date").ToString
                 impVisitSymbol = dsHomesImp.Tables("Default").Rows(i).Item("v_symbol").ToString
-                impTerrComments = dsHomesImp.Tables("Default").Rows(i).Item("comments").ToString
+                impComments = dsHomesImp.Tables("Default").Rows(i).Item("comments").ToString
                 'create a new dv and set filter to search for the record in the Homes table.
                 dv = New DataView(dsHomes.Tables("Default"))
                 With dv
@@ -125,22 +125,22 @@ Public Class clsCheckIn
                 'did we find the record
                 If dv.Count = 1 Then
                     For Each drv In dv
-                        terrname = drv.Row.Item("terrnum").ToString
-                        sheetname = drv.Row.Item("sheetnum").ToString
-                        linename = drv.Row.Item("linenum").ToString
+                        terrNum = drv.Row.Item("terrnum").ToString
+                        sheetNum = drv.Row.Item("sheetnum").ToString
+                        lineNum = drv.Row.Item("linenum").ToString
                         addr1 = drv.Row.Item("addr1").ToString
                         addr2 = drv.Row.Item("addr2").ToString
                         visit_date = drv.Row.Item("v_date").ToString
                         visit_symbol = drv.Row.Item("v_symbol").ToString
-                        terrcomments = drv.Row.Item("comments").ToString
+                        comments = drv.Row.Item("comments").ToString
 
                     Next
                     ' The update uses the key values as stored in the table, not as imported.
-                    updateHomesField(terrname, sheetname, linename, "addr1", addr1, impAddr1)
-                    updateHomesField(terrname, sheetname, linename, "addr2", addr2, impAddr2)
-                    updateHomesField(terrname, sheetname, linename, "v_date", visit_date, impVisitDate)
-                    updateHomesField(terrname, sheetname, linename, "v_symbol", visit_symbol, impVisitSymbol)
-                    updateHomesField(terrname, sheetname, linename, "comments", terrcomments, impTerrComments)
+                    updateHomesField(terrNum, sheetNum, lineNum, "addr1", addr1, impAddr1)
+                    updateHomesField(terrNum, sheetNum, lineNum, "addr2", addr2, impAddr2)
+                    updateHomesField(terrNum, sheetNum, lineNum, "v_date", visit_date, impVisitDate)
+                    updateHomesField(terrNum, sheetNum, lineNum, "v_symbol", visit_symbol, impVisitSymbol)
+                    updateHomesField(terrNum, sheetNum, lineNum, "comments", comments, impComments)
 
                 ElseIf dv.Count > 0 Then
                     Err.Raise(999, , "ERROR BAD DATA, duplicate records found!! - Aborting")

@@ -315,13 +315,13 @@ Public Class clsPublisher
     End Function
 
 
-#Region " assign ipad to publisher functionality "
+#Region " assign mobile device to publisher functionality "
     ''' <summary>
     ''' Finds the publisher holding this device and reports whether that publisher has a territory
     ''' checked out. A device held by nobody gives False.
     ''' </summary>
     Private Function mobilePublisherHasTerrCheckedOut(ByVal mobileDeviceId As String) As Boolean
-        Dim aPub As New clsTerritory
+        Dim oTer As New clsTerritory
         Try
             cn.Open()
             Dim q As String = "select * from Publishers where mobileDeviceId = ?"
@@ -340,7 +340,7 @@ Public Class clsPublisher
             cn.Close()
             ' An id of 0 stands for no holder, so no territory lookup is made.
             If iPubId <> 0 Then
-                If aPub.pubHasTerrCheckedOut(iPubId) Then
+                If oTer.pubHasTerrCheckedOut(iPubId) Then
                     mobilePublisherHasTerrCheckedOut = True
                 Else
                     mobilePublisherHasTerrCheckedOut = False
@@ -449,9 +449,8 @@ Public Class clsPublisher
                 Exit Function
             End If
 
-            ' Despite its name, pubId holds the device id currently stored for this publisher.
-            Dim pubId As String = getPublisherMobileDeviceId(publisherId)
-            If pubId = "" Then
+            Dim deviceId As String = getPublisherMobileDeviceId(publisherId)
+            If deviceId = "" Then
                 ' this publisher is not assigned to a device, check to see if the mobile device is assigned to a publisher
                 cleanMobileDeviceId(mobileDeviceId)
                 If updatePublisherMobileDeviceId(publisherId, mobileDeviceId) Then
@@ -463,7 +462,7 @@ Public Class clsPublisher
             End If
             ' A publisher already on a different device is not reassigned here. Nothing is changed
             ' for either result.
-            If pubId = mobileDeviceId Then
+            If deviceId = mobileDeviceId Then
                 setPublisherMobileDeviceId = "<ALREADYSET>"
                 Exit Function
             Else
@@ -477,12 +476,12 @@ Public Class clsPublisher
 
     ' this function returns if the current publisher is assigned to a mobile device
     Public Function isPocketPublisher(ByVal publisherId As Integer) As Boolean
-        Dim pubId As String
+        Dim deviceId As String
         Try
             ' An unknown publisher also counts as not assigned, because the lookup returns "" for
             ' it.
-            pubId = getPublisherMobileDeviceId(publisherId)
-            If pubId = "" Then
+            deviceId = getPublisherMobileDeviceId(publisherId)
+            If deviceId = "" Then
                 isPocketPublisher = False
                 Exit Function
             End If

@@ -222,10 +222,10 @@ Public Class frmNewPublisher
         '//Purpose:  Calls function to create a publisher
         '//Created:  Sep 5 2009
         '//Updated:  Sep 7 2009
-        Dim stuPublisher As New clsPublisher
+        Dim objPublisher As New clsPublisher
         Try
             ' Field order must match the parameter order of clsPublisher.createPublisher.
-            If stuPublisher.createPublisher(txtPubFirstName.Text, txtPubLastName.Text, txtPubAddr1.Text, txtPubAddr2.Text, txtPubCity.Text, txtPubState.Text, txtPubZip.Text, txtPubPhone.Text, txtPubFax.Text, txtPubEmail.Text, txtPubComments.Text) = True Then
+            If objPublisher.createPublisher(txtPubFirstName.Text, txtPubLastName.Text, txtPubAddr1.Text, txtPubAddr2.Text, txtPubCity.Text, txtPubState.Text, txtPubZip.Text, txtPubPhone.Text, txtPubFax.Text, txtPubEmail.Text, txtPubComments.Text) = True Then
                 createPublisher = True
                 Select Case language
                     Case "English"
@@ -246,11 +246,11 @@ Public Class frmNewPublisher
         '//Purpose:  Calls function to delete a publisher
         '//Created:  Sep 5 2009
         '//Updated:  Sep 7 2009
-        Dim stuTerritory As New clsTerritory
-        Dim stuPublisher As New clsPublisher
+        Dim objTerritory As New clsTerritory
+        Dim objPublisher As New clsPublisher
         Try
             'check if publisher has any territory checked-out
-            If stuTerritory.pubHasTerrCheckedOut(publisherId) = True Then
+            If objTerritory.pubHasTerrCheckedOut(publisherId) = True Then
                 Select Case language
                     Case "English"
                         MsgBox("ERROR: Publisher cannot be deleted because he has a territory checked out!", MsgBoxStyle.Information)
@@ -262,7 +262,7 @@ Public Class frmNewPublisher
             Else
                 ' The confirmation names the publisher from the text boxes, which still hold the
                 ' deleted record at this point.
-                If stuPublisher.deletePublisher(publisherId) = True Then
+                If objPublisher.deletePublisher(publisherId) = True Then
                     Select Case language
                         Case "English"
                             MsgBox("Publisher " & txtPubFirstName.Text & " " & txtPubLastName.Text & " was deleted successfully.", MsgBoxStyle.Information)
@@ -337,11 +337,11 @@ Public Class frmNewPublisher
         '//Created:  May 22 2009
         '//Updated:  Sep 7 2009
         Dim dsPublisher As DataSet
-        Dim stuPublisher As New clsPublisher
+        Dim objPublisher As New clsPublisher
         Dim shownId As Integer
         Try
             If publisherArray IsNot Nothing Then shownId = publisherArray(Slider1.Value).publisher_Id
-            dsPublisher = stuPublisher.getAllPublishers(False)
+            dsPublisher = objPublisher.getAllPublishers(False)
             If dsPublisher.Tables("Default").Rows.Count > 0 Then
                 ' ReDim without Preserve, so the array is rebuilt from scratch and matches the
                 ' current row order.
@@ -437,8 +437,8 @@ Public Class frmNewPublisher
         '//Updated:  Sep 7 2009
         Dim stuPub As clsPublisher.Publisher
         Try
-            Dim stuPublisher As New clsPublisher
-            stuPub = stuPublisher.setupPubStruc(publisherId)
+            Dim objPublisher As New clsPublisher
+            stuPub = objPublisher.setupPubStruc(publisherId)
             ' Clearing first leaves no trace of the previous publisher's values.
             Call clearFields()
             Call populatePubFields(stuPub)
@@ -455,11 +455,11 @@ Public Class frmNewPublisher
         '//Purpose:  Sub to update a publisher
         '//Created:  Sep 5 2009
         '//Updated:  Sep 7 2009
-        Dim stuPublisher As New clsPublisher
+        Dim objPublisher As New clsPublisher
         Try
             ' A False result from clsPublisher shows nothing. Success messages are suppressed only
             ' when bSilentMode is True.
-            If stuPublisher.updatePublisher(publisherId, txtPubFirstName.Text, txtPubLastName.Text, txtPubAddr1.Text, txtPubAddr2.Text, txtPubCity.Text, txtPubState.Text, txtPubZip.Text, txtPubPhone.Text, txtPubFax.Text, txtPubEmail.Text, txtPubComments.Text) = True Then
+            If objPublisher.updatePublisher(publisherId, txtPubFirstName.Text, txtPubLastName.Text, txtPubAddr1.Text, txtPubAddr2.Text, txtPubCity.Text, txtPubState.Text, txtPubZip.Text, txtPubPhone.Text, txtPubFax.Text, txtPubEmail.Text, txtPubComments.Text) = True Then
                 If Not bSilentMode Then
                     Select Case language
                         Case "English"
