@@ -358,6 +358,8 @@ Public Class frmNewPublisher
                 Case Is > 0
                     Slider1.Minimum = 0
                     Slider1.Maximum = dsPublisher.Tables("Default").Rows.Count - 1
+                    ' Mono's TrackBar keeps a Value above the new Maximum; bring it within range.
+                    If Slider1.Value > Slider1.Maximum Then Slider1.Value = Slider1.Maximum
                     ' After a rebuild the thumb moves to the shown publisher's place in the new order.
                     For i As Integer = 0 To Slider1.Maximum
                         If publisherArray(i).publisher_Id = shownId Then Slider1.Value = i

@@ -25,6 +25,7 @@ Public Class PublisherTests
         fresh()
         Dim ann As Integer = newPublisher("Ann", "Smith")
         Dim bob As Integer = newPublisher("Bob", "Jones")
+        Dim zoe As Integer = newPublisher("Zoe", "Young")
         newTerritory("1")
         Call New clsTerritory().checkOutTerritory("1", ann, Today)
         openMode2 = "edit"
@@ -46,15 +47,22 @@ Public Class PublisherTests
             Assert.Equal("ERROR: Publisher cannot be deleted because he has a territory checked out!", d.Messages(2))
             Assert.Equal("Ann", New clsPublisher().setupPubStruc(ann).publisherFirstName)
 
-            f.Slider1.Value = 0
+            ' The last in name order: the form goes back to the first with no error box.
+            f.Slider1.Value = 2
             f.cmdDelete.PerformClick()
-            Assert.Equal("Publisher Bob Jones was deleted successfully.", d.Messages(4))
+            Assert.Equal("Publisher Zoe Young was deleted successfully.", d.Messages.Last())
+            Assert.Equal(5, d.Messages.Count)
+            Assert.Equal(0, New clsPublisher().setupPubStruc(zoe).publisherId)
+            Assert.Equal("Bob", f.txtPubFirstName.Text)
+
+            f.cmdDelete.PerformClick()
+            Assert.Equal("Publisher Bob Jones was deleted successfully.", d.Messages(6))
             Assert.Equal(0, New clsPublisher().setupPubStruc(bob).publisherId)
 
             Assert.Equal("Ann", f.txtPubFirstName.Text)
             f.txtPubPhone.Text = "555-0101"
             f.Close()
-            Assert.Equal("Would you like to save changes to the current publisher?", d.Messages(5))
+            Assert.Equal("Would you like to save changes to the current publisher?", d.Messages(7))
         End Using
         Assert.Equal("555-0101", New clsPublisher().setupPubStruc(ann).publisherPhone)
     End Sub
